@@ -39,6 +39,13 @@ Public Class Slider_XControl
         Me.Visible = True
     End Sub
 
+    Private Sub picSlider_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicSlider.MouseDown
+        ' The drag is measured from the point where the thumb was grabbed.
+        _dragModeEnabled = True
+        _startDragPoint = e.Location
+        RaiseEvent SliderMouseDown(sender, e)
+    End Sub
+
     Private Sub picSlider_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicSlider.MouseMove
         If Not _dragModeEnabled Then
         Else

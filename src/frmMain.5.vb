@@ -224,7 +224,7 @@ Partial Public Class frmMain
             ' position for an empty search.
             If InStr(1, LCase(dgPlayList.Rows(iRow).Cells("Path").Value), LCase(SearchString)) > 0 Then
                 dgPlayList.Rows(iRow).Selected = True
-                dgPlayList.CurrentCell = dgPlayList(0, CurrentSongIndex)
+                dgPlayList.CurrentCell = dgPlayList(0, iRow)
                 LabelSong.Visible = True
                 ' The matching row is played first, and only then does the selection move on
                 ' to the next song.
@@ -470,6 +470,13 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Drag Form"
+
+    Private Sub frmMain_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+        ' The window is borderless, so the grab point in client coordinates is also its offset
+        ' from the window's corner.
+        mouse_offset = New Point(-e.X, -e.Y)
+        IsDragging = True
+    End Sub
 
     Private Sub frmMain_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         Dim mp As Point

@@ -1,4 +1,4 @@
-Imports SeVeN_Mp3_Player.csMusicPlayer
+Imports SeVeN_Mp3_Player.csMusicLibrary
 Imports UltraID3Lib
 Imports System.IO
 Imports System.Text

@@ -7,7 +7,6 @@ Imports System.Security
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Delegate Sub FileWatcher(ByVal mp3Path As String, ByVal mp3filename As String)
 
 #Region "Declarations"
     'CLASSES
@@ -252,6 +251,5 @@ Partial Public Class frmMain
         Public lpszProgressTitle As String
     End Structure
 
-    Delegate Sub SetTextCallback(ByVal mp3Path As String, ByVal mp3filename As String)
 
 End Class
