@@ -16,7 +16,7 @@ Partial Public Class frmMain
         ' Removals at or after the current song leave CurrentSongIndex alone.
         If e.RowIndex < CurrentSongIndex Then
 
-            CurrentSongIndex = e.RowCount
+            CurrentSongIndex -= e.RowCount
 
         End If
 

@@ -1,12 +1,4 @@
 Public Class PlaybackTests
-    ''' <summary>
-    ''' A player whose main list holds the given songs, as if loaded from the saved list.
-    ''' </summary>
-    Private Function WithSongs(ParamArray Names() As String) As frmMain
-        File.WriteAllLines(Path.Combine(Folder, "main.tal"), Names.Select(Function(n) n & "|" & Path.Combine(Songs, n & ".mp3")))
-        Return Start(KeepLists:=True)
-    End Function
-
     Public Sub New()
         Fresh()
     End Sub
@@ -214,6 +206,47 @@ Public Class PlaybackTests
         Assert.Equal("0:03 / 0:03", Form.lblPos.Text)
         Click(Form.lblPos)
         Assert.Equal("0:00 / 0:03", Form.lblPos.Text)
+        Form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MissingAndEmptyFilesAreNotPlayed()
+        Mp3("gone.mp3")
+        File.WriteAllText(Path.Combine(Songs, "empty.mp3"), "")
+        Dim Form As frmMain = WithSongs("gone", "empty")
+        File.Delete(Path.Combine(Songs, "gone.mp3"))
+        DoubleClick(Form.dgPlayList, 0)
+        Assert.Equal("Song does not exist anymore.", Form.LabelSong.Text)
+        DoubleClick(Form.dgPlayList, 1)
+        Assert.Equal("Problem with music file.", Form.LabelSong.Text)
+        Assert.Equal("stopped", MusicPlayer(Form).currentStatus)
+        Form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SongOfAnHourShowsHoursInASmallerFont()
+        Dim Wave As New List(Of Byte)(Text.Encoding.ASCII.GetBytes("RIFF" & New String(ChrW(0), 4) & "WAVEfmt "))
+        Wave.AddRange(BitConverter.GetBytes(16)) : Wave.AddRange({1, 0, 1, 0}) : Wave.AddRange(BitConverter.GetBytes(8000))
+        Wave.AddRange(BitConverter.GetBytes(8000)) : Wave.AddRange({1, 0, 8, 0}) : Wave.AddRange(Text.Encoding.ASCII.GetBytes("data"))
+        Wave.AddRange(BitConverter.GetBytes(8000 * 3700)) : Wave.AddRange(New Byte(99) {})
+        File.WriteAllBytes(Path.Combine(Songs, "long.mp3"), Wave.ToArray())
+        Dim Form As frmMain = WithSongs("long")
+        DoubleClick(Form.dgPlayList, 0)
+        Assert.Equal("1:01:40", Form.lblDur.Text)
+        Assert.Equal(14, Form.lblBigPos.Font.Size)
+        Form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PlayButtonPlaysTheSelectedSongWhenNothingWasPlayed()
+        Mp3("a.mp3", 3) : Dim Chosen As String = Mp3("b.mp3", 3)
+        Dim Form As frmMain = WithSongs("a", "b")
+        Click(Form.ButtonPause)
+        Form.dgPlayList.ClearSelection()
+        Form.dgPlayList.Rows(1).Selected = True
+        Click(Form.ButtonPlay)
+        Assert.Equal(Chosen, MusicPlayer(Form).filename)
+        Assert.Equal("playing", MusicPlayer(Form).currentStatus)
         Form.Close()
     End Sub
 End Class

@@ -18,22 +18,28 @@ Module Player
         End Get
     End Property
 
-    ''' <summary>
-    ''' A new player window on default settings, with no saved lists unless the test wrote them.
-    ''' </summary>
-    Public Function Start(Optional ByVal KeepLists As Boolean = False) As frmMain
-        If Not KeepLists Then
-            File.Delete(Path.Combine(Folder, "main.tal"))
-            File.Delete(Path.Combine(Folder, "favorite.tal"))
-        End If
+    Public Function Start() As frmMain
         Dim Form As New frmMain()
         Form.Show()
         Pump()
         Return Form
     End Function
 
+    ''' <summary>
+    ''' A player whose main list holds the given songs, as if loaded from the saved list.
+    ''' </summary>
+    Public Function WithSongs(ParamArray Names() As String) As frmMain
+        File.WriteAllLines(Path.Combine(Folder, "main.tal"), Names.Select(Function(n) n & "|" & Path.Combine(Songs, n & ".mp3")))
+        Return Start()
+    End Function
+
+    ''' <summary>
+    ''' Default settings, no saved lists and an empty song folder.
+    ''' </summary>
     Public Sub Fresh()
         Settings.Reset()
+        File.Delete(Path.Combine(Folder, "main.tal"))
+        File.Delete(Path.Combine(Folder, "favorite.tal"))
         If Directory.Exists(Songs) Then Directory.Delete(Songs, True)
         Directory.CreateDirectory(Songs)
     End Sub

@@ -13,7 +13,7 @@ Public Class StartupTests
         Settings.PlayerOnTop = True
         Settings.AutoFolder = Songs
 
-        Dim Form As frmMain = Start(KeepLists:=True)
+        Dim Form As frmMain = Start()
 
         Assert.Equal(700, Form.SliderVolume.Value)
         Assert.Equal(1200, Form.SliderSpeed.Value)
