@@ -77,10 +77,10 @@ Public Class PlaybackTests
         Click(Form.PicNoRepeat)
         Assert.True(Form.PicRepeat.Visible)
         DoubleClick(Form.dgPlayList, 0)
-        Pump(1600)
+        Pump(700)
+        Assert.True(WaitFor(Function() MusicPlayer(Form).positionInSec < 0.5))
         Assert.Equal(First, MusicPlayer(Form).filename)
         Assert.Equal("playing", MusicPlayer(Form).currentStatus)
-        Assert.True(MusicPlayer(Form).positionInSec < 0.9)
         Form.Close()
     End Sub
 
