@@ -7,7 +7,6 @@ Imports System.Security
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-
 #Region "Declarations"
     'CLASSES
 
@@ -250,6 +249,5 @@ Partial Public Class frmMain
         Public hNameMappings As Integer
         Public lpszProgressTitle As String
     End Structure
-
 
 End Class

@@ -78,6 +78,9 @@ Namespace HundredMilesSoftware.UltraID3Lib
         End Sub
     End Class
 
+    ''' <summary>
+    ''' The same fields, read from the ID3v1 tag.
+    ''' </summary>
     Public Class ID3v1Tag
         Inherits ID3v23Tag
 
