@@ -55,13 +55,14 @@ Public Class ListTests
 
     <Fact>
     Public Sub FavouriteButtonKeepsPlaysAndForgetsASong()
-        Mp3("a.mp3") : Dim Kept As String = Mp3("b.mp3")
+        Mp3("a.mp3") : Dim Kept As String = Mp3("b.mp3", Title:="Kept", Artist:="Band")
         Dim Form As frmMain = WithSongs("a", "b")
         Form.dgPlayList.ClearSelection()
         Form.dgPlayList.Rows(1).Selected = True
         Click(Form.FavButton2)
         Assert.True(Form.FavHasButton2.Visible)
         Assert.Equal(Kept, Settings.Favorites2)
+        Assert.Equal("Band - Kept", Form.FavHasButton2.Storage2)
         Click(Form.FavHasButton2)
         Assert.Equal(Kept, MusicPlayer(Form).filename)
         Click(Form.FavHasButton2, MouseButtons.Right)
