@@ -9,10 +9,6 @@ Public Class FolderTests
         Return Music
     End Function
 
-    Private Function Paths(ByVal Form As frmMain) As String()
-        Return Form.dgPlayList.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Path").Value)).OrderBy(Function(p) p).ToArray()
-    End Function
-
     <Fact>
     Public Sub AddFolderAddsItsMusicFilesWithSubfolders()
         Dim Music As String() = MusicFolder()
@@ -21,7 +17,7 @@ Public Class FolderTests
         Answer("OK")
         Click(Form.ButtonFolder)
         Assert.True(WaitFor(Function() Form.dgPlayList.Rows.Count = 3))
-        Assert.Equal(Music.OrderBy(Function(p) p), Paths(Form))
+        Assert.Equal(Music.OrderBy(Function(p) p), Paths(Form.dgPlayList).OrderBy(Function(p) p))
         Assert.Equal("3", Form.LabelPlaylist.Text)
         Pump(300)
         Form.FolderDialog.SelectedPath = Path.Combine(Songs, "sub")
@@ -38,7 +34,7 @@ Public Class FolderTests
         Settings.AutoFolder = Songs
         Dim Form As frmMain = Start()
         Assert.True(WaitFor(Function() Form.dgPlayList.Rows.Count = 3))
-        Assert.Equal(Music.OrderBy(Function(p) p), Paths(Form))
+        Assert.Equal(Music.OrderBy(Function(p) p), Paths(Form.dgPlayList).OrderBy(Function(p) p))
         Form.Close()
     End Sub
 End Class

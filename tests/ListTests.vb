@@ -3,10 +3,6 @@ Public Class ListTests
         Fresh()
     End Sub
 
-    Private Function Paths(ByVal Grid As DataGridView) As String()
-        Return Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Path").Value)).ToArray()
-    End Function
-
     <Fact>
     Public Sub SavedM3uOpensAgainWithTheSameSongs()
         Dim Saved As String() = {Mp3("a.mp3"), Mp3("b.mp3")}

@@ -44,6 +44,10 @@ Module Player
         Directory.CreateDirectory(Songs)
     End Sub
 
+    Public Function Paths(ByVal Grid As DataGridView) As String()
+        Return Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Path").Value)).ToArray()
+    End Function
+
     Public Function MusicPlayer(ByVal Form As frmMain) As csMusicLibrary
         Return Form.GetType().GetField("csMusicPlayer", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
     End Function
