@@ -86,13 +86,13 @@ Public Class csMusicLibrary
 
     Public ReadOnly Property formatPosition() As String
         Get
-            Return FormatTime(Status("position") \ 1000)
+            Return FormatTime(Int(positionInSec))
         End Get
     End Property
 
     Public ReadOnly Property formatDuration() As String
         Get
-            Return FormatTime(Status("length") \ 1000)
+            Return FormatTime(durationInSec)
         End Get
     End Property
 
