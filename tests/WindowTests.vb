@@ -18,6 +18,22 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub WindowAndOptionsAreDrawnWithNoTransparencyKeyShowing()
+        Dim Form As frmMain = Start()
+        Click(Form.ButtonSetup)
+        Pump(500)
+        Using Shot As New Bitmap(Form.Width, Form.Height)
+            Using Screen As Graphics = Graphics.FromImage(Shot)
+                Screen.CopyFromScreen(Form.Location, Point.Empty, Form.Size)
+            End Using
+            Dim Red As Integer = Form.TransparencyKey.ToArgb()
+            Dim Shown As Integer = Enumerable.Range(0, Shot.Width * Shot.Height).Count(Function(i) Shot.GetPixel(i Mod Shot.Width, i \ Shot.Width).ToArgb() = Red)
+            Assert.Equal(0, Shown)
+        End Using
+        Form.Close()
+    End Sub
+
+    <Fact>
     Public Sub AutoPlayStartsTheListAtStart()
         Dim First As String = Mp3("a.mp3", 3)
         Mp3("b.mp3", 3)
