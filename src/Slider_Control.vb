@@ -79,9 +79,7 @@ Public Class Slider_Control
 
 
     Private Sub MoveSlider()
-        ' Built from absolute values, so this equals Maximum - Minimum only when both are
-        ' non-negative.
-        Dim range As Integer = Math.Abs(_maxValue) - Math.Abs(_minValue)
+        Dim range As Integer = _maxValue - _minValue
         Dim Percentage As Single = Math.Abs((CSng(_value - _minValue) / CSng(range)) - 1)
         ' Example with Height 94, thumb 8, Buffer 3 and range 0..100: the track is 80 px, and
         ' value 25 gives 0.75 * 80 + 3 = Top 63.
@@ -163,7 +161,7 @@ Public Class Slider_Control
         Percentage = Convert.ToInt32(Math.Abs((Percentage * 100) - 100))
         ' The percentage and the value are passed as the sender argument.
         RaiseEvent ValuePercentChanged(Percentage, New EventArgs)
-        _value = (((Math.Abs(_maxValue) - Math.Abs(_minValue)) * (Percentage / 100)) + Math.Abs(_minValue))
+        _value = (((_maxValue - _minValue) * (Percentage / 100)) + _minValue)
         RaiseEvent ValueChanged(_value, New EventArgs)
     End Sub
 

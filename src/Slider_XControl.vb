@@ -32,8 +32,9 @@ Public Class Slider_XControl
         Me.Width = Me.BackgroundImage.Width
         PicSlider.Top = (Me.Height / 2) - (PicSlider.Height / 2)
         Buffer = 3
-        ' The thumb starts at the left end here, whatever Value is.
+        ' The thumb starts at the left end, then moves to where Value puts it.
         PicSlider.Left = 0 + Buffer
+        MoveSlider()
         ' Handles pending messages while the control is still hidden.
         Application.DoEvents()
         Me.Visible = True
@@ -76,13 +77,12 @@ Public Class Slider_XControl
 
 
     Private Sub MoveSlider()
-        ' With Maximum 0 and Minimum 0 the range would be zero, so the thumb is not moved.
-        If _maxValue = 0 Then
+        ' With Maximum equal to Minimum the range would be zero, so the thumb is not moved.
+        If _maxValue = _minValue Then
             Exit Sub
         End If
-        Dim range As Integer = Math.Abs(_maxValue) - Math.Abs(_minValue)
-        ' Unlike the drag path, this ratio is not offset by Minimum.
-        Dim Percentage As Single = CSng(_value) / CSng(range)
+        Dim range As Integer = _maxValue - _minValue
+        Dim Percentage As Single = CSng(_value - _minValue) / CSng(range)
         If _dragModeEnabled Then
             Exit Sub
         Else
@@ -169,7 +169,7 @@ Public Class Slider_XControl
         RaiseEvent ValuePercentChanged(Percentage, New EventArgs)
         ' Example with Width 207, thumb 13, Buffer 3 and range 0..100: the track is 188 px. Left
         ' 50 gives 47/188 = 0.25, reported as 75 percent, so the value is 100 - 75 = 25.
-        _value = Math.Abs(_maxValue) - ((Math.Abs(_maxValue) - Math.Abs(_minValue)) * (Percentage / 100) + Math.Abs(_minValue))
+        _value = _maxValue - ((_maxValue - _minValue) * (Percentage / 100))
         RaiseEvent ValueChanged(_value, New EventArgs)
     End Sub
 

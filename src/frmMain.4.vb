@@ -99,10 +99,9 @@ Partial Public Class frmMain
         Try
             For index As Integer = 0 To z.Count - 1
                 ' Each entry is "Title|Path", and Collection is one-based, hence index + 1. A line
-                ' without a path field throws, and the Catch ends the load keeping the rows
-                ' already added.
+                ' without a path field is passed over.
                 tString = Split(z(index + 1).ToString, "|")
-                If tString(1) <> "" Then
+                If UBound(tString) > 0 AndAlso tString(1) <> "" Then
                     tName = ReadMp3Name(tString(1), tString(0), False)
                     PlayList.Rows.Add(New String() {tName, tString(1)})
                     PlayList.Rows(PlayList.Rows.Count - 1).Cells(0).ToolTipText = tName & vbCrLf & tString(1)

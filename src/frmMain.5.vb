@@ -17,7 +17,6 @@ Partial Public Class frmMain
 
             Dim sPath As String = e.FullPath
             Dim sExt As String = Path.GetExtension(sPath)
-            MsgBox(sPath)
             ' Files with no extension are skipped.
             If sExt = "" Then
                 Exit Sub
@@ -119,8 +118,9 @@ Partial Public Class frmMain
 
         'ADD TO LIST PREVIOUS SONG
         If Not CType(sender, DataGridView).Name = "dgPreviousList" Then
-            If SafeAddPrevious(sender.SelectedRows(0).Cells("Path").Value) = True Then
-                dgPreviousList.Rows.Add(New Object() {sender.SelectedRows(0).Cells("Title").Value, sender.SelectedRows(0).Cells("Path").Value})
+            ' The clicked row, since the selection may already have moved on to the next song.
+            If SafeAddPrevious(sender.Rows(e.RowIndex).Cells("Path").Value) = True Then
+                dgPreviousList.Rows.Add(New Object() {sender.Rows(e.RowIndex).Cells("Title").Value, sender.Rows(e.RowIndex).Cells("Path").Value})
             End If
         End If
     End Sub
@@ -540,10 +540,10 @@ Partial Public Class frmMain
 
     Private Sub LabelLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelLink.Click
         Dim Url As String = LabelSong.Text.ToString().Trim
-        ' Dashes become spaces, then every space becomes "+". "Band - Song" gives
-        ' "Band+++Song".
+        ' Dashes become spaces, the text is escaped for the query, and every space becomes "+".
+        ' "Band - Song" gives "Band+++Song".
         Url = Url.Replace("-", " ")
-        Url = Url.Replace(" ", "+")
+        Url = Uri.EscapeDataString(Url).Replace("%20", "+")
         Url = "http://www.google.com/search?q=" + Url + " lyrics&btnI=1"
         ' A URL passed to Process.Start opens in the default browser.
         System.Diagnostics.Process.Start(Url)
@@ -617,8 +617,10 @@ Partial Public Class frmMain
 
                 Dim dObj As New DataObject(DataFormats.FileDrop, FileList)
 
-                ' DoDragDrop does not return until the drop finishes or is cancelled.
+                ' DoDragDrop does not return until the drop finishes or is cancelled; a drop
+                ' inside the player has restored AllowDrop by then, a drop elsewhere has not.
                 sender.DoDragDrop(dObj, DragDropEffects.Copy)
+                dgPlayList.AllowDrop = True
 
             End If
         End If

@@ -116,12 +116,12 @@ Partial Public Class frmMain
 #Region "Favlist"
 
     ''' <summary>
-    ''' The guard tests only the main grid's selection. The path comes from the main grid when
-    ''' it is visible and otherwise from the search grid. All six FavButton handlers differ only
+    ''' The path comes from the main grid when it is visible and otherwise from the search grid,
+    ''' and the guard tests the selection of that grid. All six FavButton handlers differ only
     ''' in the slot number, 1 to 6.
     ''' </summary>
     Private Sub FavButton1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FavButton1.MouseUp
-        If dgPlayList.SelectedRows.Count = 0 Then
+        If If(dgPlayList.Visible, dgPlayList, dgSearchList).SelectedRows.Count = 0 Then
             Exit Sub
         End If
 
@@ -135,7 +135,7 @@ Partial Public Class frmMain
 
 
     Private Sub FavButton2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FavButton2.MouseUp
-        If dgPlayList.SelectedRows.Count = 0 Then
+        If If(dgPlayList.Visible, dgPlayList, dgSearchList).SelectedRows.Count = 0 Then
             Exit Sub
         End If
 
@@ -148,7 +148,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub FavButton3_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FavButton3.MouseUp
-        If dgPlayList.SelectedRows.Count = 0 Then
+        If If(dgPlayList.Visible, dgPlayList, dgSearchList).SelectedRows.Count = 0 Then
             Exit Sub
         End If
 
@@ -161,7 +161,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub FavButton4_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FavButton4.MouseUp
-        If dgPlayList.SelectedRows.Count = 0 Then
+        If If(dgPlayList.Visible, dgPlayList, dgSearchList).SelectedRows.Count = 0 Then
             Exit Sub
         End If
 
@@ -174,7 +174,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub FavButton5_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FavButton5.MouseUp
-        If dgPlayList.SelectedRows.Count = 0 Then
+        If If(dgPlayList.Visible, dgPlayList, dgSearchList).SelectedRows.Count = 0 Then
             Exit Sub
         End If
 
@@ -187,7 +187,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub FavButton6_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FavButton6.MouseUp
-        If dgPlayList.SelectedRows.Count = 0 Then
+        If If(dgPlayList.Visible, dgPlayList, dgSearchList).SelectedRows.Count = 0 Then
             Exit Sub
         End If
 
@@ -525,20 +525,18 @@ Partial Public Class frmMain
 
         Select Case ctlSaveFileDialog.ShowDialog
             Case Windows.Forms.DialogResult.OK
-                ' Both extension checks are case-sensitive. A file name ending in neither
-                ' exact suffix saves nothing. Only the main grid is saved, whichever list is
-                ' on screen.
-                If ctlSaveFileDialog.FileName.EndsWith(".m3u") Then
+                ' Both extension checks ignore case. A file name ending in neither suffix
+                ' saves nothing. Only the main grid is saved, whichever list is on screen.
+                If ctlSaveFileDialog.FileName.EndsWith(".m3u", StringComparison.OrdinalIgnoreCase) Then
                     For intCount = 0 To CInt(dgPlayList.RowCount) - 1
                         colListToSave.Add(dgPlayList.Rows.Item(intCount).Cells.Item("Path").Value)
                     Next
                     savePlaylist(ctlSaveFileDialog.FileName, colListToSave)
                 End If
-                If ctlSaveFileDialog.FileName.EndsWith(".tal") Then
+                If ctlSaveFileDialog.FileName.EndsWith(".tal", StringComparison.OrdinalIgnoreCase) Then
                     For intCount = 0 To CInt(dgPlayList.RowCount) - 1
-                        ' Each .tal entry is "Title,Path". The loader treats the text before
-                        ' the first comma as the title and the text up to the second comma as
-                        ' the path.
+                        ' Each .tal entry is "Title,Path". The loaders take the path from the
+                        ' first comma that is followed by a drive, a share or the root.
                         colListToSave.Add(dgPlayList.Rows.Item(intCount).Cells.Item("Title").Value & "," & dgPlayList.Rows.Item(intCount).Cells.Item("Path").Value)
                     Next
                     savePlaylist(ctlSaveFileDialog.FileName, colListToSave)
@@ -566,9 +564,9 @@ Partial Public Class frmMain
     Private Sub LblAutoFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblAutoFolder.Click
         Dim szFolder As String
 
-        ' The dialog result is not checked. A cancel shows up only as an empty SelectedPath,
-        ' and SelectedPath is not cleared here.
-        FolderDialog.ShowDialog()
+        ' The dialog is shared, so after a cancel SelectedPath can still hold another
+        ' chooser's folder.
+        If FolderDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         If FolderDialog.SelectedPath = "" Then
             Exit Sub
         End If
@@ -582,7 +580,7 @@ Partial Public Class frmMain
     Private Sub LblWatchFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblWatchFolder.Click
         Dim szFolder As String
 
-        FolderDialog.ShowDialog()
+        If FolderDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         If FolderDialog.SelectedPath = "" Then
             Exit Sub
         End If
@@ -660,7 +658,7 @@ Partial Public Class frmMain
                 If ctlDialogResult = Windows.Forms.DialogResult.Cancel Then
                     Exit Sub
                 End If
-                If ctlOpenFileDialog.FileName.EndsWith(".m3u") Then
+                If ctlOpenFileDialog.FileName.EndsWith(".m3u", StringComparison.OrdinalIgnoreCase) Then
                     ' The main list is cleared before the playlist is read. If the playlist is
                     ' empty, the list stays cleared.
                     dgPlayList.Rows.Clear()
@@ -688,7 +686,7 @@ Partial Public Class frmMain
                         End If
                     Next
                 Else
-                    If ctlOpenFileDialog.FileName.EndsWith(".tal") Then
+                    If ctlOpenFileDialog.FileName.EndsWith(".tal", StringComparison.OrdinalIgnoreCase) Then
                         dgPlayList.Rows.Clear()
                         LabelPlaylist.Text = "Searching.."
                         colMusicPath = openPlaylist(ctlOpenFileDialog.FileName)
@@ -700,7 +698,10 @@ Partial Public Class frmMain
                             Exit Sub
                         End If
                         For intCount = 0 To colMusicPath.Count - 1
-                            Dim szSplit As Array = Split(colMusicPath(intCount + 1).ToString, ",")
+                            ' Titles and file names may hold commas, so the path starts at the
+                            ' first comma that is followed by a drive, a share or the root.
+                            Dim szMatch As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(colMusicPath(intCount + 1).ToString, "^(.*?),((?:[A-Za-z]:\\|\\\\|/).*)$")
+                            Dim szSplit As Array = {szMatch.Groups(1).Value, szMatch.Groups(2).Value}
                             If szSplit(1) <> "" Then
                                 AddToList(szSplit(1), szSplit(0))
                                 LabelPlaylist.Text = dgPlayList.Rows.Count
@@ -708,8 +709,7 @@ Partial Public Class frmMain
                             End If
                         Next
                     Else
-                        ' Every other choice is added as a single song, including a playlist
-                        ' whose extension differs in case.
+                        ' Every other choice is added as a single song.
                         AddToList(ctlOpenFileDialog.FileName)
                         LabelPlaylist.Text = dgPlayList.Rows.Count
                     End If

@@ -57,9 +57,8 @@ Partial Public Class frmMain
 
             If Answer = Windows.Forms.DialogResult.Cancel Then Exit Sub
 
-            ' The match is case-sensitive, so a name ending in ".M3U" or ".TAL" falls through to
-            ' the last branch and is added as one song.
-            If FilterDialog.FileName.EndsWith(".m3u") Then
+            ' The match ignores case, so a name ending in ".M3U" or ".TAL" is read as a playlist.
+            If FilterDialog.FileName.EndsWith(".m3u", StringComparison.OrdinalIgnoreCase) Then
                 dgPlayList.Rows.Clear()
                 LabelPlaylist.Text = "Searching.."
 
@@ -90,7 +89,7 @@ Partial Public Class frmMain
                     End If
                 Next
 
-            ElseIf FilterDialog.FileName.EndsWith(".tal") Then
+            ElseIf FilterDialog.FileName.EndsWith(".tal", StringComparison.OrdinalIgnoreCase) Then
                 dgPlayList.Rows.Clear()
                 LabelPlaylist.Text = "Searching.."
 
@@ -106,9 +105,12 @@ Partial Public Class frmMain
 
                 For AddCount = 0 To inputFromCollection.Count - 1
 
-                    ' Each .tal entry is comma-separated: field 1 is passed as the path and field
-                    ' 0 as the second argument to AddToList.
-                    splitArray = Split(inputFromCollection.Item(AddCount + 1).ToString(), ",")
+                    ' Each .tal entry is "Title,Path": field 1 is passed as the path and field 0 as
+                    ' the second argument to AddToList. Titles and file names may hold commas, so
+                    ' the path starts at the first comma that is followed by a drive, a share or
+                    ' the root.
+                    Dim splitMatch As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(inputFromCollection.Item(AddCount + 1).ToString(), "^(.*?),((?:[A-Za-z]:\\|\\\\|/).*)$")
+                    splitArray = New String() {splitMatch.Groups(1).Value, splitMatch.Groups(2).Value}
 
                     If splitArray(1) <> "" Then
                         AddToList(splitArray(1), splitArray(0))
@@ -223,10 +225,10 @@ Partial Public Class frmMain
         'changes the current playlist to the Favorites List.
         If PlayFavoritesMenuItem.Checked = True Then
             ' CurrentSongIndex points into whichever list was playing, so only that list's current
-            ' row is reset to white. It must be a valid row index there.
-            dgPlayList.Rows(CurrentSongIndex).Cells("Title").Style.ForeColor = Color.White
+            ' row is reset to white, when that list has such a row.
+            If dgPlayList.Rows.Count > CurrentSongIndex Then dgPlayList.Rows(CurrentSongIndex).Cells("Title").Style.ForeColor = Color.White
         Else
-            dgFavoriteList.Rows(CurrentSongIndex).Cells("Title").Style.ForeColor = Color.White
+            If dgFavoriteList.Rows.Count > CurrentSongIndex Then dgFavoriteList.Rows(CurrentSongIndex).Cells("Title").Style.ForeColor = Color.White
 
         End If
         ' Playback moves to the next song in the list now in use.

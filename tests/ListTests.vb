@@ -22,8 +22,8 @@ Public Class ListTests
 
     <Fact>
     Public Sub SavedTalOpensAgainWithTheSameSongs()
-        Dim Saved As String() = {Mp3("a.mp3"), Mp3("b.mp3")}
-        Dim Form As frmMain = WithSongs("a", "b")
+        Dim Saved As String() = {Mp3("a, b.mp3"), Mp3("c.mp3")}
+        Dim Form As frmMain = WithSongs("a, b", "c")
         Dim List As String = Path.Combine(Songs, "list.tal")
         Answer("Save", List)
         Click(Form.ButtonSave)
@@ -31,7 +31,7 @@ Public Class ListTests
         Answer("Open", List)
         Form.SongsMenuItem.PerformClick()
         Assert.Equal(Saved, Paths(Form.dgPlayList))
-        Assert.Equal({"a", "b"}, Form.dgPlayList.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Title").Value))
+        Assert.Equal({"a, b", "c"}, Form.dgPlayList.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Title").Value))
         Form.Close()
     End Sub
 
@@ -64,6 +64,9 @@ Public Class ListTests
         Click(Form.FavHasButton2, MouseButtons.Right)
         Assert.False(Form.FavHasButton2.Visible)
         Assert.Equal("", Settings.Favorites2)
+        Form.TextBoxSearch.Text = "nothing like it"
+        Click(Form.FavButton1)
+        Assert.False(Form.FavHasButton1.Visible)
         Form.Close()
     End Sub
 
@@ -84,7 +87,8 @@ Public Class ListTests
     <Fact>
     Public Sub ListsMenuShowsHistoryAndFavourites()
         Dim Played As String = Mp3("a.mp3", 3)
-        Dim Form As frmMain = WithSongs("a")
+        Mp3("b.mp3", 3)
+        Dim Form As frmMain = WithSongs("a", "b")
         DoubleClick(Form.dgPlayList, 0)
         Form.PreviousMenuItem.PerformClick()
         Assert.True(Form.dgPreviousList.Visible)
@@ -99,13 +103,30 @@ Public Class ListTests
 
     <Fact>
     Public Sub PlayFavoritesPlaysFromTheFavouriteList()
-        Mp3("a.mp3", 3) : Dim Favourite As String = Mp3("b.mp3", 3)
-        Dim Form As frmMain = WithSongs("a")
+        Dim Favourite As String = Mp3("b.mp3", 3)
+        Dim Form As frmMain = WithSongs()
         Form.dgFavoriteList.Rows.Add("b", Favourite)
         Form.PlayFavoritesMenuItem.PerformClick()
         Assert.True(Form.PlayFavoritesMenuItem.Checked)
         Click(Form.ButtonForward)
         Assert.Equal(Favourite, MusicPlayer(Form).filename)
+        Form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RowsDraggedOutLeaveThePlaylistTakingDrops()
+        Mp3("a.mp3") : Dim Dropped As String = Mp3("b.mp3")
+        Dim Form As frmMain = WithSongs("a")
+        Raise(Form.dgPlayList, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        ' An Escape key press is posted to Mono's message queue (reached through its internal
+        ' XplatUI), so the drag that the next move starts is called off at once, as by a user.
+        Dim Forms As Reflection.Assembly = GetType(Control).Assembly
+        Dim Message As Type = Forms.GetType("System.Windows.Forms.Msg")
+        Forms.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(IntPtr), Message, GetType(IntPtr), GetType(IntPtr)}, Nothing).
+            Invoke(Nothing, {Form.dgPlayList.Handle, [Enum].ToObject(Message, &H100), New IntPtr(Keys.Escape), IntPtr.Zero})
+        Raise(Form.dgPlayList, "OnMouseMove", New MouseEventArgs(MouseButtons.Right, 0, 40, 5, 0))
+        Raise(Form.dgPlayList, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {Dropped}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Assert.Equal(2, Form.dgPlayList.Rows.Count)
         Form.Close()
     End Sub
 

@@ -11,7 +11,6 @@ Public Class WatchTests
         Dim Form As frmMain = Start()
         Form.CBFolderWatch.Checked = True
         Dim Song As String = Mp3("new.mp3")
-        Answer("OK")
         File.Move(Song, Path.Combine(Watched, "new.mp3"))
         Assert.True(WaitFor(Function() Form.dgPlayList.Rows.Count = 1))
         Assert.Equal("new", Form.dgPlayList.Rows(0).Cells("Title").Value)
