@@ -282,8 +282,8 @@ Partial Public Class frmMain
             PicPlay.Visible = True
             ' Resume music
             csMusicPlayer.resumePlay()
-            ' Resuming turns timer t back on, since Stop turns it off.
-            t.Enabled = True
+            ' Resuming turns TimerPlayback back on, since Stop turns it off.
+            TimerPlayback.Enabled = True
         End If
     End Sub
 
@@ -300,10 +300,10 @@ Partial Public Class frmMain
         LabelSong.ForeColor = Color.Lime
         ' Song position counter
         lblPos.Text = "0:00 / 0:00"
-        ' Stop resets the icon to state 0 and turns off timer t, which Play and Pause later
+        ' Stop resets the icon to state 0 and turns off TimerPlayback, which Play and Pause later
         ' turn back on.
         IconChange(0)
-        t.Enabled = False
+        TimerPlayback.Enabled = False
     End Sub
 
     Private Sub ButtonPlay_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonPlay.MouseUp
@@ -314,7 +314,7 @@ Partial Public Class frmMain
             PicPlay.Visible = True
             ' Resume music
             csMusicPlayer.resumePlay()
-            t.Enabled = True
+            TimerPlayback.Enabled = True
         Else
 
             ' When nothing is paused, Play does not resume. It calls MovePlayIndex with

@@ -24,7 +24,7 @@ Partial Public Class frmMain
         Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.t = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerPlayback = New System.Windows.Forms.Timer(Me.components)
         Me.lblPos = New System.Windows.Forms.Label()
         Me.lblDur = New System.Windows.Forms.Label()
         Me.TxtSong = New System.Windows.Forms.TextBox()
@@ -135,9 +135,9 @@ Partial Public Class frmMain
         CType(Me.dgFavoriteList, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        't
+        'TimerPlayback
         '
-        Me.t.Interval = 500
+        Me.TimerPlayback.Interval = 500
         '
         'lblPos
         '

@@ -6,7 +6,7 @@ Imports System.IO
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub t_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t.Tick
+    Private Sub TimerPlayback_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerPlayback.Tick
         Dim x As String
         Dim tNext As String
         x = LabelSong.Text
@@ -42,7 +42,7 @@ Partial Public Class frmMain
                 csMusicPlayer.stopPlay()
                 ' The timer is stopped before moving on so no later tick handles the same stopped
                 ' state again; PlaySong turns it back on.
-                t.Enabled = False
+                TimerPlayback.Enabled = False
                 IconChange(0)
                 If PicRepeat.Visible Then
                     MovePlayIndex("Repeat")
@@ -293,7 +293,7 @@ Partial Public Class frmMain
         csMusicPlayer.rightVolume = SliderVolume.Value
         csMusicPlayer.playSpeed = SliderSpeed.Value
 
-        t.Enabled = True
+        TimerPlayback.Enabled = True
         ' The maximum is in seconds, matching positionInSec used by the tick.
         SliderTime.Maximum = csMusicPlayer.durationInSec
         lblDur.Text = csMusicPlayer.formatDuration
@@ -375,7 +375,7 @@ Partial Public Class frmMain
         csMusicPlayer.stopPlay()
         ' Stopping the timer after stopPlay keeps a tick from treating the stop as the end of a
         ' song and starting the next one.
-        t.Enabled = False
+        TimerPlayback.Enabled = False
         ClearSongInfo()
         SaveCurrentLists()
     End Sub

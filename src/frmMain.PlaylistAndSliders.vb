@@ -82,7 +82,7 @@ Partial Public Class frmMain
     End Sub
     Private Sub PanelStop_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         csMusicPlayer.stopPlay()
-        t.Enabled = False
+        TimerPlayback.Enabled = False
         ClearSongInfo()
     End Sub
 
@@ -277,7 +277,7 @@ Partial Public Class frmMain
                     lblBigPos.ForeColor = Color.White
                     PicStop.Visible = False
                     PicPlay.Visible = True
-                    t.Enabled = True
+                    TimerPlayback.Enabled = True
                     Exit Sub
                 End If
             End If

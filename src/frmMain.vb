@@ -49,7 +49,7 @@ Partial Public Class frmMain
     Friend WithEvents FavHasButton3 As SeVeN_Mp3_Player.Button
 #End Region
 
-    Friend WithEvents t As System.Windows.Forms.Timer
+    Friend WithEvents TimerPlayback As System.Windows.Forms.Timer
     Friend WithEvents lblPos As System.Windows.Forms.Label
     Friend WithEvents lblDur As System.Windows.Forms.Label
     ''' <summary>

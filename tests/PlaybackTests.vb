@@ -52,7 +52,7 @@ Public Class PlaybackTests
         Assert.Equal("stopped", MusicPlayer(Form).currentStatus)
         Assert.Equal("0:00 / 0:00", Form.lblPos.Text)
         Assert.True(Form.PicStop.Visible)
-        Assert.False(Form.t.Enabled)
+        Assert.False(Form.TimerPlayback.Enabled)
         Form.Close()
     End Sub
 
@@ -119,7 +119,7 @@ Public Class PlaybackTests
         Click(Form.ButtonPlay)
         Assert.Equal("playing", MusicPlayer(Form).currentStatus)
         Assert.Equal(First, MusicPlayer(Form).filename)
-        Assert.True(Form.t.Enabled)
+        Assert.True(Form.TimerPlayback.Enabled)
         Form.Close()
     End Sub
 
