@@ -1,5 +1,5 @@
 Imports SeVeN_Mp3_Player.csMusicLibrary
-Imports UltraID3Lib
+Imports HundredMilesSoftware.UltraID3Lib
 Imports System.IO
 Imports System.Text
 

@@ -2,8 +2,6 @@ Imports System.Runtime.InteropServices
 Imports System.IO
 Imports System.Media
 Imports System.Threading
-Imports SeVeN_Mp3_Player.SkinEngine
-Imports SeVeN_Mp3_Player.CSkin___V2
 Imports SeVeN_Mp3_Player.csMusicLibrary
 Imports HundredMilesSoftware.UltraID3Lib
 
