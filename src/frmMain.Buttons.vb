@@ -58,13 +58,13 @@ Partial Public Class frmMain
 #Region "Addfav" ' FavHasButton1
 
     ''' <summary>
-    ''' A left click plays the path stored in Stor1. Any other mouse button calls AddFavButton
+    ''' A left click plays the path stored in Storage1. Any other mouse button calls AddFavButton
     ''' with an empty path for the same slot. The six FavHasButton handlers differ only in the
     ''' slot number.
     ''' </summary>
     Private Sub FavHasButton1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FavHasButton1.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            PlaySong(FavHasButton1.Stor1, "", Nothing)
+            PlaySong(FavHasButton1.Storage1, "", Nothing)
         Else
             AddFavButton("", 1)
         End If
@@ -72,7 +72,7 @@ Partial Public Class frmMain
 
     Private Sub FavHasButton2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FavHasButton2.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            PlaySong(FavHasButton2.Stor1, "", Nothing)
+            PlaySong(FavHasButton2.Storage1, "", Nothing)
         Else
             AddFavButton("", 2)
         End If
@@ -80,7 +80,7 @@ Partial Public Class frmMain
 
     Private Sub FavHasButton3_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FavHasButton3.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            PlaySong(FavHasButton3.Stor1, "", Nothing)
+            PlaySong(FavHasButton3.Storage1, "", Nothing)
         Else
             AddFavButton("", 3)
         End If
@@ -88,7 +88,7 @@ Partial Public Class frmMain
 
     Private Sub FavHasButton4_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FavHasButton4.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            PlaySong(FavHasButton4.Stor1, "", Nothing)
+            PlaySong(FavHasButton4.Storage1, "", Nothing)
         Else
             AddFavButton("", 4)
         End If
@@ -96,7 +96,7 @@ Partial Public Class frmMain
 
     Private Sub FavHasButton5_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FavHasButton5.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            PlaySong(FavHasButton5.Stor1, "", Nothing)
+            PlaySong(FavHasButton5.Storage1, "", Nothing)
         Else
             AddFavButton("", 5)
         End If
@@ -104,7 +104,7 @@ Partial Public Class frmMain
 
     Private Sub FavHasButton6_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FavHasButton6.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            PlaySong(FavHasButton6.Stor1, "", Nothing)
+            PlaySong(FavHasButton6.Storage1, "", Nothing)
         Else
             AddFavButton("", 6)
         End If
