@@ -43,13 +43,13 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Delegate Sub FileWatcher(ByVal mp3Path As String, ByVal mp3filename As String)
+    Private Delegate Sub FileWatchAddCallback(ByVal mp3Path As String, ByVal mp3filename As String)
     Private Sub FileWatchAdd(ByVal mp3Path As String, ByVal mp3filename As String)
         On Error Resume Next
         ' Calls from another thread are passed to the UI thread through Invoke, so the grid
         ' and label are only changed by the thread that owns them.
         If InvokeRequired Then
-            Invoke(New FileWatcher(AddressOf FileWatchAdd), New Object() {mp3Path, mp3filename})
+            Invoke(New FileWatchAddCallback(AddressOf FileWatchAdd), New Object() {mp3Path, mp3filename})
         Else
             AddToList(mp3Path, mp3filename)
             LabelPlaylist.Text = dgPlayList.Rows.Count
@@ -58,14 +58,13 @@ Partial Public Class frmMain
     End Sub
 #End Region
 
-    Private Delegate Sub SetTextCallback(ByVal mp3Path As String, ByVal mp3filename As String)
-    Private Sub SetText(ByVal mp3Path As String, ByVal mp3filename As String)
+    Private Delegate Sub AddFoundSongCallback(ByVal mp3Path As String, ByVal mp3filename As String)
+    Private Sub AddFoundSong(ByVal mp3Path As String, ByVal mp3filename As String)
         ' Runs on the search thread as well as the UI thread; the list is only changed on the
         ' UI thread. mp3Count is counted only on this path, not for files added by the
         ' watcher.
         If dgPlayList.InvokeRequired Then
-            Dim d As New SetTextCallback(AddressOf SetText)
-            Me.Invoke(d, New Object() {mp3Path, mp3filename})
+            Me.Invoke(New AddFoundSongCallback(AddressOf AddFoundSong), New Object() {mp3Path, mp3filename})
         Else
             AddToList(mp3Path, mp3filename)
             mp3Count += 1
@@ -75,7 +74,7 @@ Partial Public Class frmMain
 
 
     Public Sub AddSong(ByVal SongFile As System.IO.FileInfo)
-        SetText(SongFile.FullName.ToString, SongFile.Name)
+        AddFoundSong(SongFile.FullName, SongFile.Name)
 
     End Sub
     Private Sub PanelStop_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
