@@ -28,13 +28,13 @@ Partial Public Class frmMain
     'Cuando presionas enter en el TextBoxSearch
     Private Sub TextBoxSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxSearch.KeyPress
         ' Escape empties the box, and the TextChanged handler then returns to the main list.
-        If Asc(e.KeyChar) = 27 Then
+        If Asc(e.KeyChar) = Keys.Escape Then
             TextBoxSearch.Clear()
             e.Handled = True
         End If
 
         ' Enter is swallowed so the single-line search box does not beep.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
         End If
     End Sub
@@ -783,8 +783,8 @@ Partial Public Class frmMain
         struct.wFunc = FO_DELETE
         ' SHFileOperation reads pFrom as a list ended by two null characters. This one plus
         ' the terminator added when the string is marshaled marks a single file.
-        struct.pFrom = sPath & ChrW(0)
-        struct.pTo = ChrW(0)
+        struct.pFrom = sPath & vbNullChar
+        struct.pTo = vbNullChar
         ' FOF_ALLOWUNDO sends the file to the Recycle Bin instead of deleting it outright.
         ' FOF_NOCONFIRMATION skips the shell prompt because the caller has already asked the
         ' user.

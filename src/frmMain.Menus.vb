@@ -209,14 +209,14 @@ Partial Public Class frmMain
 #Region "PlayList Events"
 
     Private Sub MusicPlaylist_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgSearchList.KeyPress, dgPreviousList.KeyPress, dgFavoriteList.KeyPress
-        ' Escape (27) returns to the main playlist view.
-        If Asc(e.KeyChar) = 27 Then
+        ' Escape returns to the main playlist view.
+        If Asc(e.KeyChar) = Keys.Escape Then
             TogglePlaylists(True)
             e.Handled = True
         End If
 
-        ' Enter (13) is marked handled here so it goes no further as a key press.
-        If Asc(e.KeyChar) = 13 Then
+        ' Enter is marked handled here so it goes no further as a key press.
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
         End If
     End Sub

@@ -572,7 +572,7 @@ Partial Public Class frmMain
                     Dim TrackName As String = ReadMp3Name(Fullfile.ToString)
                     sender.Rows.Add(New String() {TrackName, Fullfile.ToString})
                     ' The tooltip shows the title and the full path on two lines.
-                    sender.Rows(sender.Rows.Count - 1).Cells(0).ToolTipText = TrackName & Chr(13) + Chr(10) & Fullfile.ToString
+                    sender.Rows(sender.Rows.Count - 1).Cells(0).ToolTipText = TrackName & vbCrLf & Fullfile.ToString
                     LabelPlaylist.Text = sender.Rows.Count
                     ' DoEvents lets the window repaint during a long drop, but other UI events
                     ' can also run before the loop ends.
