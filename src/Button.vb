@@ -114,7 +114,7 @@ Public Class Button
             Dim mousePos As New Point(Cursor.Position.X, Cursor.Position.Y)
             ' The tooltip is reset only when the cursor has moved since the last enter.
             If mousePos <> Me.oldMousePos Then
-                ToolTip1.SetToolTip((ButtonPicture), "  " & Stor2 & "  ")
+                ToolTip1.SetToolTip(ButtonPicture, "  " & Stor2 & "  ")
             End If
             Me.oldMousePos = Cursor.Position
         End If

@@ -23,12 +23,6 @@ Public Class Slider_Control
         Me.Visible = False
         PicSlider.Height = PicSlider.Image.Height
         PicSlider.Width = PicSlider.Image.Width
-        Dim height As Integer
-        If PicSlider.Width > Me.BackgroundImage.Width Then
-            height = PicSlider.Width + 4
-        Else
-            height = Me.BackgroundImage.Width + 4
-        End If
         Me.Height = Me.BackgroundImage.Height
         Me.Width = Me.BackgroundImage.Width
         PicSlider.Top = (Me.Width / 2) - (PicSlider.Width / 2)
@@ -99,7 +93,6 @@ Public Class Slider_Control
             If Value = _value Then
                 Exit Property
             End If
-            Dim _oldValue As Integer = _value
             _value = Value
             MoveSlider()
         End Set

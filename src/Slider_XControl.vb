@@ -22,12 +22,6 @@ Public Class Slider_XControl
     Private Sub Slider_XControl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Visible = False
         PicSlider.Size = PicSlider.Image.Size
-        Dim height As Integer
-        If PicSlider.Height > Me.BackgroundImage.Height Then
-            height = PicSlider.Height + 4
-        Else
-            height = Me.BackgroundImage.Height + 4
-        End If
         Me.Height = Me.BackgroundImage.Height
         Me.Width = Me.BackgroundImage.Width
         PicSlider.Top = (Me.Height / 2) - (PicSlider.Height / 2)
@@ -108,7 +102,6 @@ Public Class Slider_XControl
                 If Value = _value Then
                     Exit Property
                 End If
-                Dim _oldValue As Integer = _value
                 _value = Value
                 MoveSlider()
             End If
@@ -164,7 +157,7 @@ Public Class Slider_XControl
     Private Sub CalculateSliderValue()
         Dim range As Integer = Me.Width - PicSlider.Width - (Buffer * 2)
         ' If the track has zero length, the ratio is not finite and Convert.ToInt32 throws.
-        Dim Percentage As Single = ((PicSlider.Left - Buffer)) / range
+        Dim Percentage As Single = (PicSlider.Left - Buffer) / range
         Percentage = Convert.ToInt32(Math.Abs((Percentage * 100) - 100))
         RaiseEvent ValuePercentChanged(Percentage, New EventArgs)
         ' Example with Width 207, thumb 13, Buffer 3 and range 0..100: the track is 188 px. Left

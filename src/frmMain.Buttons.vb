@@ -528,13 +528,13 @@ Partial Public Class frmMain
                 ' Both extension checks ignore case. A file name ending in neither suffix
                 ' saves nothing. Only the main grid is saved, whichever list is on screen.
                 If ctlSaveFileDialog.FileName.EndsWith(".m3u", StringComparison.OrdinalIgnoreCase) Then
-                    For intCount = 0 To CInt(dgPlayList.RowCount) - 1
+                    For intCount = 0 To dgPlayList.RowCount - 1
                         colListToSave.Add(dgPlayList.Rows.Item(intCount).Cells.Item("Path").Value)
                     Next
                     savePlaylist(ctlSaveFileDialog.FileName, colListToSave)
                 End If
                 If ctlSaveFileDialog.FileName.EndsWith(".tal", StringComparison.OrdinalIgnoreCase) Then
-                    For intCount = 0 To CInt(dgPlayList.RowCount) - 1
+                    For intCount = 0 To dgPlayList.RowCount - 1
                         ' Each .tal entry is "Title,Path". The loaders take the path from the
                         ' first comma that is followed by a drive, a share or the root.
                         colListToSave.Add(dgPlayList.Rows.Item(intCount).Cells.Item("Title").Value & "," & dgPlayList.Rows.Item(intCount).Cells.Item("Path").Value)

@@ -8,9 +8,7 @@ Partial Public Class frmMain
 
     Private Sub TimerPlayback_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerPlayback.Tick
         Dim x As String
-        Dim tNext As String
         x = LabelSong.Text
-        tNext = LblNextSong.Text
         If LabelSong.ForeColor = Color.Lime And LabelSong.Width - 5 < lblsong.Width Then
             ' Rotates the title one character left per tick, e.g. "Song    " becomes "ong    S";
             ' the spaces added in LoadSongInfo keep the end apart from the start.
@@ -119,23 +117,16 @@ Partial Public Class frmMain
 
     Private Sub SaveCurrentLists(Optional ByVal Path As String = "")
         Dim x As Collection = New Collection
-        Dim endOfList As Integer
-        Dim fileOfList As Integer
-        fileOfList = 0
-        endOfList = 0
 
-        endOfList = dgPlayList.RowCount - 1
-        For index As Integer = fileOfList To endOfList
+        For index As Integer = 0 To dgPlayList.RowCount - 1
             ' Same "Title|Path" format that LoadStartupList splits.
             x.Add(dgPlayList.Rows(index).Cells("Title").Value & "|" & dgPlayList.Rows(index).Cells("Path").Value)
         Next
         csMusicPlayer.savePlaylist(Application.StartupPath & "\main.tal", x)
 
         x = New Collection
-        fileOfList = 0
 
-        endOfList = dgFavoriteList.RowCount - 1
-        For index As Integer = fileOfList To endOfList
+        For index As Integer = 0 To dgFavoriteList.RowCount - 1
             x.Add(dgFavoriteList.Rows(index).Cells("Title").Value & "|" & dgFavoriteList.Rows(index).Cells("Path").Value)
         Next
         csMusicPlayer.savePlaylist(Application.StartupPath & "\favorite.tal", x)
@@ -343,10 +334,7 @@ Partial Public Class frmMain
     Private Sub frmMain_DragDrop(ByVal senfder As Object, ByVal e As System.Windows.Forms.DragEventArgs)
         Dim docs As Array = e.Data.GetData(DataFormats.FileDrop)
         If Not docs Is Nothing Then
-            Dim y As String
-            y = docs.GetValue(0).ToString
-
-            AddToList(y, "")
+            AddToList(docs.GetValue(0).ToString, "")
             LabelPlaylist.Text = dgPlayList.Rows.Count.ToString
         End If
     End Sub
@@ -542,9 +530,6 @@ Partial Public Class frmMain
         ' The thread is created, not started, here; FormClosing relies on it existing when it
         ' tests IsAlive.
         Mp3ThreadSearch = New Thread(AddressOf MusicSearch)
-
-        Dim info As System.Diagnostics.FileVersionInfo = _
-            System.Diagnostics.FileVersionInfo.GetVersionInfo(Reflection.Assembly.GetExecutingAssembly().Location)
 
         ParameterOption()
 

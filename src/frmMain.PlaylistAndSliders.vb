@@ -375,8 +375,7 @@ Partial Public Class frmMain
         ' the same value. The retry loops in MovePlayIndex keep drawing until the value
         ' differs. max is exclusive: RandomNumber(0, 5) returns 0 to 4.
         Dim generator As New Random()
-        Dim Findex As Object = generator.Next(min, max)
-        Return Findex
+        Return generator.Next(min, max)
 
     End Function
 #End Region
@@ -536,7 +535,7 @@ Partial Public Class frmMain
 #Region "Search Words Song"
 
     Private Sub LabelLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelLink.Click
-        Dim Url As String = LabelSong.Text.ToString().Trim
+        Dim Url As String = LabelSong.Text.Trim
         ' Dashes become spaces, the text is escaped for the query, and every space becomes "+".
         ' "Band - Song" gives "Band+++Song".
         Url = Url.Replace("-", " ")
