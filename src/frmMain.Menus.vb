@@ -183,24 +183,24 @@ Partial Public Class frmMain
     Private Sub AddToFavoriteMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddToFavoriteMenuItem.Click
         'Adds selected songs from CurrentPlaylist to Favorite Playlist
 
-        Dim dgDataThing As DataGridViewSelectedRowCollection = Nothing ' to hold our current selection 
-        Dim ThisObject As DataGridViewRow
+        Dim SelectedSongs As DataGridViewSelectedRowCollection = Nothing ' to hold our current selection 
+        Dim SongRow As DataGridViewRow
 
         'determines the currently active playlist
-        If dgPlayList.Visible = True Then dgDataThing = dgPlayList.SelectedRows
-        If dgPreviousList.Visible = True Then dgDataThing = dgPreviousList.SelectedRows
-        If dgSearchList.Visible = True Then dgDataThing = dgSearchList.SelectedRows
+        If dgPlayList.Visible = True Then SelectedSongs = dgPlayList.SelectedRows
+        If dgPreviousList.Visible = True Then SelectedSongs = dgPreviousList.SelectedRows
+        If dgSearchList.Visible = True Then SelectedSongs = dgSearchList.SelectedRows
 
         ' This exits when no grid is visible or nothing is selected.
-        If dgDataThing Is Nothing OrElse dgDataThing.Count = 0 Then Exit Sub
+        If SelectedSongs Is Nothing OrElse SelectedSongs.Count = 0 Then Exit Sub
 
-        For Each ThisObject In dgDataThing
+        For Each SongRow In SelectedSongs
 
             ' Column 0 is read as the title and Path is looked up by name, so every source grid
             ' needs a column named "Path".
-            If dgPlayList.Visible = True Then dgFavoriteList.Rows.Add(ThisObject.Cells(0).Value, ThisObject.Cells("Path").Value)
-            If dgPreviousList.Visible = True Then dgFavoriteList.Rows.Add(ThisObject.Cells(0).Value, ThisObject.Cells("Path").Value)
-            If dgSearchList.Visible = True Then dgFavoriteList.Rows.Add(ThisObject.Cells(0).Value, ThisObject.Cells("Path").Value)
+            If dgPlayList.Visible = True Then dgFavoriteList.Rows.Add(SongRow.Cells(0).Value, SongRow.Cells("Path").Value)
+            If dgPreviousList.Visible = True Then dgFavoriteList.Rows.Add(SongRow.Cells(0).Value, SongRow.Cells("Path").Value)
+            If dgSearchList.Visible = True Then dgFavoriteList.Rows.Add(SongRow.Cells(0).Value, SongRow.Cells("Path").Value)
         Next
     End Sub
 

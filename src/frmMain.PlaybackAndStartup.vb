@@ -7,12 +7,12 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     Private Sub TimerPlayback_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerPlayback.Tick
-        Dim x As String
-        x = LabelSong.Text
+        Dim SongTitle As String
+        SongTitle = LabelSong.Text
         If LabelSong.ForeColor = Color.Lime And LabelSong.Width - 5 < lblsong.Width Then
             ' Rotates the title one character left per tick, e.g. "Song    " becomes "ong    S";
             ' the spaces added in LoadSongInfo keep the end apart from the start.
-            LabelSong.Text = x.Substring(1, x.Length - 1) & x.Substring(0, 1)
+            LabelSong.Text = SongTitle.Substring(1, SongTitle.Length - 1) & SongTitle.Substring(0, 1)
         End If
 
         ' currentStatus must be at least six characters long here, and seven below, or Substring
@@ -81,55 +81,55 @@ Partial Public Class frmMain
         If Not File.Exists(Path) Then
             Exit Sub
         End If
-        Dim z As Collection = New Collection
-        Dim tString As Array
-        Dim tName As String
+        Dim Lines As Collection = New Collection
+        Dim Fields As Array
+        Dim Title As String
 
         ' The list is cleared only when the file exists; a missing file leaves the current rows,
         ' an empty file leaves the list empty.
         PlayList.Rows.Clear()
 
-        z = csMusicPlayer.openPlaylist(Path)
-        If z.Count = 0 Then
-            z = Nothing
+        Lines = csMusicPlayer.openPlaylist(Path)
+        If Lines.Count = 0 Then
+            Lines = Nothing
             Exit Sub
         End If
         Try
-            For index As Integer = 0 To z.Count - 1
+            For index As Integer = 0 To Lines.Count - 1
                 ' Each entry is "Title|Path", and Collection is one-based, hence index + 1. A line
                 ' without a path field is passed over.
-                tString = Split(z(index + 1).ToString, "|")
-                If UBound(tString) > 0 AndAlso tString(1) <> "" Then
-                    tName = ReadMp3Name(tString(1), tString(0), False)
-                    PlayList.Rows.Add(New String() {tName, tString(1)})
-                    PlayList.Rows(PlayList.Rows.Count - 1).Cells(0).ToolTipText = tName & vbCrLf & tString(1)
+                Fields = Split(Lines(index + 1).ToString, "|")
+                If UBound(Fields) > 0 AndAlso Fields(1) <> "" Then
+                    Title = ReadMp3Name(Fields(1), Fields(0), False)
+                    PlayList.Rows.Add(New String() {Title, Fields(1)})
+                    PlayList.Rows(PlayList.Rows.Count - 1).Cells(0).ToolTipText = Title & vbCrLf & Fields(1)
                     LabelPlaylist.Text = PlayList.Rows.Count.ToString
                 End If
             Next
-            z = Nothing
+            Lines = Nothing
 
-            tString = Nothing
+            Fields = Nothing
         Catch ex As Exception
-            z = Nothing
-            tString = Nothing
+            Lines = Nothing
+            Fields = Nothing
         End Try
     End Sub
 
     Private Sub SaveCurrentLists(Optional ByVal Path As String = "")
-        Dim x As Collection = New Collection
+        Dim Lines As Collection = New Collection
 
         For index As Integer = 0 To dgPlayList.RowCount - 1
             ' Same "Title|Path" format that LoadStartupList splits.
-            x.Add(dgPlayList.Rows(index).Cells("Title").Value & "|" & dgPlayList.Rows(index).Cells("Path").Value)
+            Lines.Add(dgPlayList.Rows(index).Cells("Title").Value & "|" & dgPlayList.Rows(index).Cells("Path").Value)
         Next
-        csMusicPlayer.savePlaylist(Application.StartupPath & "\main.tal", x)
+        csMusicPlayer.savePlaylist(Application.StartupPath & "\main.tal", Lines)
 
-        x = New Collection
+        Lines = New Collection
 
         For index As Integer = 0 To dgFavoriteList.RowCount - 1
-            x.Add(dgFavoriteList.Rows(index).Cells("Title").Value & "|" & dgFavoriteList.Rows(index).Cells("Path").Value)
+            Lines.Add(dgFavoriteList.Rows(index).Cells("Title").Value & "|" & dgFavoriteList.Rows(index).Cells("Path").Value)
         Next
-        csMusicPlayer.savePlaylist(Application.StartupPath & "\favorite.tal", x)
+        csMusicPlayer.savePlaylist(Application.StartupPath & "\favorite.tal", Lines)
 
     End Sub
 
@@ -331,7 +331,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub frmMain_DragDrop(ByVal senfder As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub frmMain_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
         Dim docs As Array = e.Data.GetData(DataFormats.FileDrop)
         If Not docs Is Nothing Then
             AddToList(docs.GetValue(0).ToString, "")

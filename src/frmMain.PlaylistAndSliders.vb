@@ -321,18 +321,18 @@ Partial Public Class frmMain
                     LblNextSong.Text = " " & selGrid.SelectedRows(0).Cells(0).Value
 
                 Case "RandomNext"
-                    Dim iindex As Integer = CurrentSongIndex
+                    Dim NextIndex As Integer = CurrentSongIndex
                     ' Keeps drawing until the index differs from CurrentSongIndex. A one-row
                     ' grid exits after one draw, because otherwise the loop could never end.
-                    Do While iindex = CurrentSongIndex
-                        iindex = RandomNumber(0, selGrid.Rows.Count)
+                    Do While NextIndex = CurrentSongIndex
+                        NextIndex = RandomNumber(0, selGrid.Rows.Count)
                         If selGrid.Rows.Count = 1 Then
                             Exit Do
                         End If
 
                     Loop
-                    selGrid.Rows(iindex).Selected = True
-                    LblNextSong.Text = " " & selGrid.Rows(iindex).Cells(0).Value
+                    selGrid.Rows(NextIndex).Selected = True
+                    LblNextSong.Text = " " & selGrid.Rows(NextIndex).Cells(0).Value
 
                 Case "Back"
 
