@@ -39,7 +39,7 @@ Partial Public Class frmMain
         'alright I know this is a complex way, but hey, it works, never try forever right?
         Dim Answer As DialogResult = Nothing
         Dim FilterDialog As OpenFileDialog
-        Dim TempString As String
+        Dim SongName As String
         Dim inputFromCollection As New Collection
         Dim splitArray As Array
         Dim AddCount As Integer = 0
@@ -79,8 +79,8 @@ Partial Public Class frmMain
 
                     ' The Collection is 1-based, so the zero-based loop counter is shifted by one
                     ' when reading items.
-                    TempString = ReadMp3Name(inputFromCollection.Item(AddCount + 1).ToString, "", False)
-                    If TempString <> "" Then
+                    SongName = ReadMp3Name(inputFromCollection.Item(AddCount + 1).ToString, "", False)
+                    If SongName <> "" Then
                         AddToList(inputFromCollection.Item(AddCount + 1).ToString, "")
                         LabelPlaylist.Text = dgPlayList.Rows.Count
                         ' This repaints the running count and processes pending input between

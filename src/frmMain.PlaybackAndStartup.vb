@@ -198,7 +198,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub PlaySong(Optional ByVal mp3Pth As String = "", Optional ByVal PlayOption As String = "", Optional ByVal PlaylistFrom As DataGridView = Nothing)
+    Private Sub PlaySong(Optional ByVal mp3Path As String = "", Optional ByVal PlayOption As String = "", Optional ByVal PlaylistFrom As DataGridView = Nothing)
         ' Repeat replays the file already in csMusicPlayer.filename and only restores the title
         ' text.
         If PlayOption <> "Repeat" Then
@@ -216,9 +216,9 @@ Partial Public Class frmMain
                 WhatPlaylist = PlaylistFrom
             End If
 
-            If mp3Pth <> "" Then
-                If ValidateMp3File(mp3Pth) = False Then Exit Sub
-                LoadSongInfo(mp3Pth, ReadMp3Name(mp3Pth, "", False))
+            If mp3Path <> "" Then
+                If ValidateMp3File(mp3Path) = False Then Exit Sub
+                LoadSongInfo(mp3Path, ReadMp3Name(mp3Path, "", False))
                 ' The old row's highlight is reset only when the list has more than one row and
                 ' CurrentSongIndex is still inside it.
                 If WhatPlaylist.Rows.Count > 1 And WhatPlaylist.Rows.Count > CurrentSongIndex Then
@@ -229,9 +229,9 @@ Partial Public Class frmMain
                 If WhatPlaylist.SelectedRows.Count = 0 Then Exit Sub
                 If WhatPlaylist.SelectedRows(0).Cells("Path").Value = "" Then Exit Sub
 
-                mp3Pth = WhatPlaylist.SelectedRows(0).Cells("Path").Value
+                mp3Path = WhatPlaylist.SelectedRows(0).Cells("Path").Value
 
-                If ValidateMp3File(mp3Pth) = False Then Exit Sub
+                If ValidateMp3File(mp3Path) = False Then Exit Sub
 
                 If WhatPlaylist.SelectedRows.Count <= 0 Then
                     LabelSong.ForeColor = Color.Orange
@@ -257,12 +257,12 @@ Partial Public Class frmMain
                     dgPreviousList.Rows.Add(row.Cells(0).Value, row.Cells("Path").Value)
                 End If
 
-                LoadSongInfo(mp3Pth, WhatPlaylist.SelectedRows(0).Cells("Title").Value)
-                csMusicPlayer.filename = mp3Pth
+                LoadSongInfo(mp3Path, WhatPlaylist.SelectedRows(0).Cells("Title").Value)
+                csMusicPlayer.filename = mp3Path
 
 
             End If
-            csMusicPlayer.filename = mp3Pth
+            csMusicPlayer.filename = mp3Path
 
         Else
             LabelSong.Text = lblsong.Text
