@@ -447,8 +447,8 @@ Partial Public Class frmMain
 #Region "Time Change"
 
     Private Sub lblPos_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblPos.Click
-        ' Each click switches between elapsed and remaining time. TimeChange starts False, so
-        ' remaining time is shown first.
+        ' Each click switches between elapsed and remaining time. TimeChange starts True, so
+        ' elapsed time is shown first.
         If TimeChange = True Then
             TimeChange = False
         Else
