@@ -13,10 +13,11 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub MusicPlaylist_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles dgPlayList.RowsRemoved, dgFavoriteList.RowsRemoved
 
-        ' Removals at or after the current song leave CurrentSongIndex alone.
+        ' Removals at or after the current song leave CurrentSongIndex alone; otherwise only the
+        ' removed rows before it count, so it never falls below the first removed row.
         If e.RowIndex < CurrentSongIndex Then
 
-            CurrentSongIndex -= e.RowCount
+            CurrentSongIndex -= Math.Min(e.RowCount, CurrentSongIndex - e.RowIndex)
 
         End If
 

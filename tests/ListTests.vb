@@ -36,6 +36,21 @@ Public Class ListTests
     End Sub
 
     <Fact>
+    Public Sub ListOpenedWhileALaterSongPlaysStillPlaysTheClickedRow()
+        Mp3("a.mp3") : Mp3("b.mp3") : Mp3("c.mp3")
+        Dim Wanted As String = Mp3("e.mp3")
+        Dim List As String = Path.Combine(Songs, "list.tal")
+        File.WriteAllLines(List, {"d," & Mp3("d.mp3"), "e," & Wanted})
+        Dim Form As frmMain = WithSongs("a", "b", "c")
+        DoubleClick(Form.dgPlayList, 2)
+        Answer("Open", List)
+        Click(Form.ButtonSong)
+        DoubleClick(Form.dgPlayList, 1)
+        Assert.Equal(Wanted, MusicPlayer(Form).filename)
+        Form.Close()
+    End Sub
+
+    <Fact>
     Public Sub ListsAreSavedOnCloseAndLoadedAtStart()
         Dim Saved As String() = {Mp3("a.mp3"), Mp3("b.mp3")}
         Dim Form As frmMain = WithSongs("a", "b")
